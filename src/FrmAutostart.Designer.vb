@@ -1,0 +1,101 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmAutostart
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmAutostart))
+        Me.ButtonRefresh = New System.Windows.Forms.Button()
+        Me.ButtonDisable = New System.Windows.Forms.Button()
+        Me.ListView1 = New System.Windows.Forms.ListView()
+        Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.SuspendLayout()
+        '
+        'ButtonRefresh
+        '
+        Me.ButtonRefresh.AccessibleDescription = Nothing
+        Me.ButtonRefresh.AccessibleName = Nothing
+        resources.ApplyResources(Me.ButtonRefresh, "ButtonRefresh")
+        Me.ButtonRefresh.BackgroundImage = Nothing
+        Me.ButtonRefresh.Font = Nothing
+        Me.ButtonRefresh.Name = "ButtonRefresh"
+        Me.ButtonRefresh.UseVisualStyleBackColor = True
+        '
+        'ButtonDisable
+        '
+        Me.ButtonDisable.AccessibleDescription = Nothing
+        Me.ButtonDisable.AccessibleName = Nothing
+        resources.ApplyResources(Me.ButtonDisable, "ButtonDisable")
+        Me.ButtonDisable.BackgroundImage = Nothing
+        Me.ButtonDisable.Font = Nothing
+        Me.ButtonDisable.Name = "ButtonDisable"
+        Me.ButtonDisable.UseVisualStyleBackColor = True
+        '
+        'ListView1
+        '
+        Me.ListView1.AccessibleDescription = Nothing
+        Me.ListView1.AccessibleName = Nothing
+        resources.ApplyResources(Me.ListView1, "ListView1")
+        Me.ListView1.BackgroundImage = Nothing
+        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3})
+        Me.ListView1.Font = Nothing
+        Me.ListView1.FullRowSelect = True
+        Me.ListView1.GridLines = True
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        resources.ApplyResources(Me.ColumnHeader1, "ColumnHeader1")
+        '
+        'ColumnHeader2
+        '
+        resources.ApplyResources(Me.ColumnHeader2, "ColumnHeader2")
+        '
+        'ColumnHeader3
+        '
+        resources.ApplyResources(Me.ColumnHeader3, "ColumnHeader3")
+        '
+        'FrmAutostart
+        '
+        Me.AccessibleDescription = Nothing
+        Me.AccessibleName = Nothing
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackgroundImage = Nothing
+        Me.Controls.Add(Me.ListView1)
+        Me.Controls.Add(Me.ButtonDisable)
+        Me.Controls.Add(Me.ButtonRefresh)
+        Me.Font = Nothing
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "FrmAutostart"
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ButtonRefresh As System.Windows.Forms.Button
+    Friend WithEvents ButtonDisable As System.Windows.Forms.Button
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Base for tool panels; its background image comes from the designer.
+''' </summary>
+Public Class TaskPanelBase
+
+End Class
