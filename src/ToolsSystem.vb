@@ -28,7 +28,7 @@ Partial Public Class ToolsSystem
                 reg.DisableRegistry(True)
                 ' Process.Start does not wait, so the success message can appear before the .reg
                 ' import is done.
-                Process.Start(Application.StartupPath & "\reg\\Hide.reg")
+                Diagnostics.Process.Start(Application.StartupPath & "\reg\\Hide.reg")
             Else
                 reg.FixHideFile()
                 reg.DisableRegistry(True)
@@ -47,7 +47,7 @@ Partial Public Class ToolsSystem
             Dim reg As New ClassRegistry
             If InStr(GetWinName(), "Windows 7") > 0 Or InStr(GetWinName(), "Vista") > 0 Then
                 reg.DisableRegistry(True)
-                Process.Start(Application.StartupPath & "\reg\\Safe.reg")
+                Diagnostics.Process.Start(Application.StartupPath & "\reg\\Safe.reg")
                 MsgBox("Process Completed successfully")
             Else
                 ' A False result ends with no message.
