@@ -24,7 +24,7 @@ Public Class FrmClearTemp
                 sFileDelete(fiFile.FullName.ToString)
                 ' The 100 ms wait per file makes 50 files take at least 5 seconds.
                 System.Threading.Thread.Sleep(100)
-                If fiFile.Exists = True Then
+                If System.IO.File.Exists(fiFile.FullName) Then
                     lvDelit.SubItems.Add("error")
                 Else
                     lvDelit.SubItems.Add("Deleteing")
