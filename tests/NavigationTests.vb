@@ -23,6 +23,7 @@ Public Class NavigationTests
         Assert.That(about.Text, Iz.EqualTo("About AlteRo"))
         Assert.That(about.LabelProductName.Text, Iz.EqualTo("AlteRo"))
         Assert.That(about.LabelVersion.Text, Iz.EqualTo("Version 1.0"))
+        Assert.That(about.LabelCopyright.Text, Iz.EqualTo("Copyright © 2013"))
         about.Close()
     End Sub
 
