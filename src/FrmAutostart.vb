@@ -7,8 +7,8 @@ Public Class FrmAutostart
     ''' </summary>
     Private Sub ButtonRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRefresh.Click
         Try
-            ' Opened writable, so missing write access throws here and nothing is listed.
-            Dim rk As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            ' Opened read-only, so a user without write access still gets the list.
+            Dim rk As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
             Dim kName() As String = rk.GetValueNames
             ListView1.Items.Clear()
             For Each strValue As String In kName
@@ -18,6 +18,7 @@ Public Class FrmAutostart
                 lvAutostart.SubItems.Add(rk.Name)
                 ListView1.Items.Add(lvAutostart)
             Next
+            rk.Close()
 
             ' If this key is missing, OpenSubKey returns Nothing and the next line throws, leaving
             ' only machine entries listed.
@@ -30,6 +31,7 @@ Public Class FrmAutostart
                 lvAutostart1.SubItems.Add(rk.Name)
                 ListView1.Items.Add(lvAutostart1)
             Next
+            rk.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -15,9 +15,12 @@ Public Class MainForm
 
         Else
             Try
-                ' A missing sound file throws here and, since both calls share this Try, the scan
-                ' is skipped as well; every error is swallowed.
-                My.Computer.Audio.Play(Application.StartupPath & "\sounds\Infected.wav")
+                ' An error playing the sound is shown, and the drive is scanned all the same.
+                Try
+                    My.Computer.Audio.Play(Application.StartupPath & "\sounds\Infected.wav")
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
 
                 ' Invoke runs UpdateStatus on the form's UI thread, whichever thread raised the
                 ' event. The argument is the drive letter plus a backslash.
@@ -197,8 +200,8 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Files with the Hidden attribute, with or without System, are marked Risky. Nothing else is
-    ''' tagged.
+    ''' Files with the Hidden attribute, with or without System, are marked Risky and listed on the
+    ''' USB Shield page. Nothing else is tagged.
     ''' </summary>
     Sub ScanUSBBoot(ByVal pattern As String, ByVal dir_info As System.IO.DirectoryInfo)
 
@@ -215,7 +218,7 @@ Public Class MainForm
                 lst.Text = file_info.FullName
 
                 lst.SubItems.Add("Risky")
-
+                USBShield.CreateInstance().ListView1.Items.Add(lst)
 
             ElseIf (attr And System.IO.FileAttributes.Hidden) = System.IO.FileAttributes.Hidden Then
 
@@ -224,7 +227,7 @@ Public Class MainForm
                 lst.Text = file_info.FullName
 
                 lst.SubItems.Add("Risky")
-
+                USBShield.CreateInstance().ListView1.Items.Add(lst)
 
             Else
 

@@ -36,9 +36,10 @@ Partial Public Class ToolsSystem
                 reg.DisableControlPanel(False)
                 reg.DisableWindowsUpdate(True)
             End If
-            ' Any exception skips this message and shows nothing.
+            ' Any exception skips this message and is shown instead.
             MsgBox("Process Completed successfully")
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -119,6 +119,9 @@ Public Class USBScan
                 Continue For
 message:
                 MsgBox("Malware cannot be deleted, check whether the disk is write protected or it has already been removed")
+                ' Resume ends the handling of this error, so the next failing file is caught too.
+                Resume NextFile
+NextFile:
             Next
         Else
             MsgBox("Please select file", MsgBoxStyle.Exclamation)
@@ -133,10 +136,10 @@ message:
         End If
         Dim Item As ListViewItem = New ListViewItem
         Dim i As Integer
-        For i = 0 To ListView1.Items.Count - 1
-            ' Always takes index 0 because each pass removes that item and shifts the rest up. The
-            ' loop count is fixed when the loop starts, so with 3 items it runs three times.
-            Item = ListView1.Items(0)
+        For i = ListView1.Items.Count - 1 To 0 Step -1
+            ' Goes from the last item up, so removing an item shifts none of those still to come.
+            ' The loop count is fixed when the loop starts, so with 3 items it runs three times.
+            Item = ListView1.Items(i)
 
             ' Entries whose file no longer exists are removed from the list without a delete
             ' attempt.
@@ -144,7 +147,8 @@ message:
                 My.Computer.FileSystem.DeleteFile(Item.Text, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently, FileIO.UICancelOption.DoNothing)
                 My.Application.DoEvents()
             End If
-            Item.Remove()
+            ' A file that could not be deleted keeps its entry.
+            If Not System.IO.File.Exists(Item.Text) Then Item.Remove()
         Next
     End Sub
 

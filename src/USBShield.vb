@@ -442,8 +442,7 @@ Public Class USBShield
 
 
     Private Sub ButtonDeletAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDeletAll.Click
-        ' Any failing line resumes at the next line, so a row is removed even when DeleteFile
-        ' throws.
+        ' Any failing line resumes at the next line; a row stays while its file is still there.
         On Error Resume Next
 
         If ListView1.Items.Count = 0 Then
@@ -452,17 +451,17 @@ Public Class USBShield
         Dim i As Integer
         Dim Invoculist As New ListViewItem
         ' The bound is fixed from the count at loop start.
-        For i = 0 To Me.ListView1.Items.Count - 1
-            ' This always reads index 0, because each Remove shifts the remaining rows up by one.
-            Invoculist = ListView1.Items(0)
+        For i = Me.ListView1.Items.Count - 1 To 0 Step -1
+            ' This reads from the last row up, so a Remove shifts no row that is still to be read.
+            Invoculist = ListView1.Items(i)
             Dim siExists As Boolean = System.IO.File.Exists(Invoculist.Text)
             If siExists Then
                 ' DeletePermanently bypasses the Recycle Bin, so the file cannot be restored from
                 ' there.
                 My.Computer.FileSystem.DeleteFile(Invoculist.Text, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
                 My.Application.DoEvents()
-                Invoculist.Remove()
             End If
+            If Not System.IO.File.Exists(Invoculist.Text) Then Invoculist.Remove()
         Next i
     End Sub
 

@@ -35,9 +35,9 @@ Public Class UsbDriveDetect
                 Case "__InstanceCreationEvent"
                     Dim DriveLetter As String
                     ' This can hold several comma-separated letters, or be empty when no volume is
-                    ' mounted yet.
+                    ' mounted yet. The drive information is that of the first letter.
                     DriveLetter = GetDriveLetterFromDisk(targetObject("Name"))
-                    Dim UsbItem As New UsbDriveEeventArgs(targetObject("Caption"), DriveLetter, EnUsbArrivedRemoved.Arrived, GetDriveInformation(DriveLetter))
+                    Dim UsbItem As New UsbDriveEeventArgs(targetObject("Caption"), DriveLetter, EnUsbArrivedRemoved.Arrived, GetDriveInformation(Split(DriveLetter, ",")(0)))
                     RaiseEvent UsbDeviceArrivedRemoved(Me, UsbItem)
                 Case "__InstanceDeletionEvent"
                     ' On removal, DriveLetter is Nothing and DriveInformation keeps the default

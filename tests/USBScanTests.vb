@@ -52,4 +52,21 @@ Public Class USBScanTests
         Assert.That(Directory.GetFiles(drive, "*", SearchOption.AllDirectories), Iz.Empty)
         Assert.That(scan.ListView1.Items, Iz.Empty)
     End Sub
+
+    <Test>
+    Public Sub DeleteAndDeleteAllKeepWhatCannotBeDeleted()
+        Dim drive As String = NewFolder(".a.exe", ".b.bat", ".c.cmd")
+        scan.GetFilesVir(New DirectoryInfo(drive))
+        RowOf(scan.ListView1, ".a.exe").Selected = True
+        RowOf(scan.ListView1, ".b.bat").Selected = True
+        File.Delete(Path.Combine(drive, ".a.exe"))
+        File.Delete(Path.Combine(drive, ".b.bat"))
+        Assert.That(MessagesShownBy(AddressOf scan.ButtonDelete.PerformClick).Count, Iz.EqualTo(2), "two files already removed")
+
+        ' /proc/version stands for a file on read-only media.
+        scan.ListView1.Items.Add("/proc/version").SubItems.Add("Risky")
+        scan.ButtonDeletAll.PerformClick()
+        Assert.That(File.Exists(Path.Combine(drive, ".c.cmd")), Iz.False)
+        Assert.That(Rows(scan.ListView1), Iz.EqualTo({"/proc/version|Risky"}))
+    End Sub
 End Class

@@ -75,4 +75,23 @@ Public Class USBShieldTests
         Assert.That(Directory.GetFiles(drive), Iz.Empty)
         Assert.That(shield.ListView1.Items, Iz.Empty)
     End Sub
+
+    <Test>
+    Public Sub DeleteAllGoesPastFilesAlreadyGoneAndKeepsWhatCannotBeDeleted()
+        Dim drive As String = NewFolder(".a.exe", ".b.exe", ".c.cmd")
+        Scan(drive)
+        File.Delete(shield.ListView1.Items(0).Text)
+        ' /proc/version stands for a file on read-only media.
+        shield.ListView1.Items.Add("/proc/version").SubItems.Add("Risky")
+        shield.ButtonDeletAll.PerformClick()
+        Assert.That(Directory.GetFiles(drive), Iz.Empty)
+        Assert.That(Rows(shield.ListView1), Iz.EqualTo({"/proc/version|Risky"}))
+    End Sub
+
+    <Test>
+    Public Sub MainWindowScanUSBBootListsHiddenFilesAsRisky()
+        Dim drive As String = NewFolder(".a.exe", "b.exe")
+        OpenMainWindow().ScanUSBBoot("*.exe", New DirectoryInfo(drive))
+        Assert.That(Rows(shield.ListView1), Iz.EqualTo({Path.Combine(drive, ".a.exe") & "|Risky"}))
+    End Sub
 End Class
