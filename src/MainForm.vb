@@ -60,8 +60,8 @@ Public Class MainForm
             driveList.EliminateDuplicates()
             ' Splitting on backslash drops the separator, so each non-empty piece gets it back
             ' before scanning.
-            Dim MS() As String = driveList.GetString.Split("\")
-            For Each c As String In MS
+            Dim driveFolders() As String = driveList.GetString.Split("\")
+            For Each c As String In driveFolders
                 If c <> "" Then
 
                     USBShield.GetFilesUSB(c & "\")

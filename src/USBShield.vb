@@ -449,19 +449,19 @@ Public Class USBShield
             Exit Sub
         End If
         Dim i As Integer
-        Dim Invoculist As New ListViewItem
+        Dim listItem As New ListViewItem
         ' The bound is fixed from the count at loop start.
         For i = Me.ListView1.Items.Count - 1 To 0 Step -1
             ' This reads from the last row up, so a Remove shifts no row that is still to be read.
-            Invoculist = ListView1.Items(i)
-            Dim siExists As Boolean = System.IO.File.Exists(Invoculist.Text)
+            listItem = ListView1.Items(i)
+            Dim siExists As Boolean = System.IO.File.Exists(listItem.Text)
             If siExists Then
                 ' DeletePermanently bypasses the Recycle Bin, so the file cannot be restored from
                 ' there.
-                My.Computer.FileSystem.DeleteFile(Invoculist.Text, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
+                My.Computer.FileSystem.DeleteFile(listItem.Text, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently, Microsoft.VisualBasic.FileIO.UICancelOption.DoNothing)
                 My.Application.DoEvents()
             End If
-            If Not System.IO.File.Exists(Invoculist.Text) Then Invoculist.Remove()
+            If Not System.IO.File.Exists(listItem.Text) Then listItem.Remove()
         Next i
     End Sub
 
