@@ -91,7 +91,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub FrmMine_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Only Task Manager or shutdown really close the form. Any other reason, including
         ' Application.Exit, hides it and cancels, so the app stays in the tray.
         If e.CloseReason = CloseReason.TaskManagerClosing Or e.CloseReason = CloseReason.WindowsShutDown Then
@@ -106,7 +106,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub FrmMine_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' UBound is the highest index, so a value above 0 means at least two processes share this
         ' name (two gives 1). This instance then ends.
         If UBound(Diagnostics.Process.GetProcessesByName(Diagnostics.Process.GetCurrentProcess.ProcessName)) > 0 Then
