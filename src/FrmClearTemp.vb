@@ -20,8 +20,8 @@ Public Class FrmClearTemp
         Try
             For Each fiFile As System.IO.FileInfo In diPath.GetFiles
                 Dim lvDelit As New ListViewItem
-                lvDelit.Text = fiFile.FullName.ToString
-                sFileDelete(fiFile.FullName.ToString)
+                lvDelit.Text = fiFile.FullName
+                sFileDelete(fiFile.FullName)
                 ' The 100 ms wait per file makes 50 files take at least 5 seconds.
                 System.Threading.Thread.Sleep(100)
                 If System.IO.File.Exists(fiFile.FullName) Then

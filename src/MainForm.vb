@@ -299,8 +299,7 @@ Public Class MainForm
             For Each drive As DriveInfo In DriveInfo.GetDrives()
                 If drive.Name <> "A:\" Then
                     If drive.IsReady AndAlso drive.DriveType = DriveType.Removable Then
-                        Dim di As New System.IO.DirectoryInfo(drive.Name.ToString)
-                        USBShield.GetFilesUSB(di.ToString)
+                        USBShield.GetFilesUSB(drive.Name)
                     End If
                 End If
             Next
@@ -343,8 +342,7 @@ Public Class MainForm
         For Each drive As DriveInfo In DriveInfo.GetDrives()
             If drive.Name <> "A:\" Then
                 If drive.IsReady AndAlso drive.DriveType = DriveType.Removable Then
-                    Dim di As New System.IO.DirectoryInfo(drive.Name.ToString)
-                    Shell("explorer " & di.ToString, AppWinStyle.NormalFocus)
+                    Shell("explorer " & drive.Name, AppWinStyle.NormalFocus)
                 End If
             End If
 
